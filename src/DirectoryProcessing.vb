@@ -15,7 +15,8 @@ Public Class DirectoryProcessing
     Dim sOutputDevice As String = "tiffg4"
     Dim iResolutionX As Integer = 200
     Dim iResolutionY As Integer = 200
-    Dim iFileCheck As Integer = 30
+    ' Kept negative, as LoadSettings stores it, so the age check looks back from now.
+    Dim iFileCheck As Integer = -30
     Dim bRemove As Boolean = False
 
     Public Sub DirProc(ByVal sInput As String, ByVal sOutput As String)

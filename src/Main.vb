@@ -19,9 +19,9 @@ Public Class Main
     Const sDefaultFileCheck As String = "30"
 
     ''' <summary>
-    ''' -1 means no folder pair is selected, so Save appends a row. Otherwise it is the row index
-    ''' edited or deleted in the table read back from the file, which assumes grid order matches
-    ''' file order.
+    ''' -1 means no folder pair is selected, so Save appends a row. Otherwise it is the selected
+    ''' pair's row index in the loaded table, the row edited or deleted in the table read back from
+    ''' the file, whatever order the grid is sorted in.
     ''' </summary>
     Dim iSelDirRow As Integer = -1
     Dim iSecondsCountdown As Integer
@@ -90,6 +90,8 @@ Public Class Main
                 grdDirectories.Columns(1).Width = iTotalWidth
                 ResetDirectories()
             Catch ex As Exception
+                ' A file left with no pairs binds no columns: the selection is cleared all the same.
+                ResetDirectories()
             End Try
         End If
 
@@ -258,7 +260,7 @@ Public Class Main
             Dim row As DataGridViewRow = grdDirectories.Rows(e.RowIndex)
             txtInput.Text = row.Cells(0).Value
             txtOutput.Text = row.Cells(1).Value
-            iSelDirRow = e.RowIndex
+            iSelDirRow = DirectCast(grdDirectories.DataSource, DataTable).Rows.IndexOf(DirectCast(row.DataBoundItem, DataRowView).Row)
             btnDelete.Visible = True
         End If
     End Sub
@@ -558,12 +560,11 @@ Public Class Main
 
 310:
         ' Errors while reading the grid jump to L0, so the rows collected so far are still
-        ' written. An empty cell (Nothing) raises such an error on .Length and ends the loop
-        ' there.
+        ' written. An empty cell (Nothing or DBNull) reads as "" and is skipped.
         On Error GoTo L0
 320:
         For Each RowDevices As DataGridViewRow In grdDevices.Rows
-            sDevice = RowDevices.Cells(0).Value
+            sDevice = Convert.ToString(RowDevices.Cells(0).Value)
 330:
             ' Blank device names are not saved.
             If sDevice.Length > 0 Then
@@ -584,9 +585,9 @@ L0:
 500:
         LoadDevices()
 510:
-        ' Reapplies defaults to every settings field, not only the rebound device combo. The
-        ' change handlers then mark settings as changed.
-        SetDefaultSettings()
+        ' Reselects the saved device in the rebound combo, as at start: the saved settings are
+        ' reloaded, or the defaults applied when there are none.
+        If LoadSettings() = False Then SetDefaultSettings()
 L1:
 999:
 

@@ -51,14 +51,18 @@ Public Class DirectoryProcessingTests
     Public Sub RecentUnreadableAndMissingInputsAreNotConverted()
         NewWorkFolder()
         Dim sIn As String = NewFolder("in"), sOut As String = NewFolder("out")
+        WritePdf(Path.Combine(sIn, "recent.pdf"))
+        File.SetLastWriteTime(Path.Combine(sIn, "recent.pdf"), Now)
+
+        ' Without Settings.xml the default File Checks of 30 seconds hold a file being written.
+        Dim dpProcess As New DirectoryProcessing()
+        dpProcess.DirProc(sIn, sOut)
+        dpProcess.DirProc(Path.Combine(sIn, "missing"), sOut)
+        Assert.False(File.Exists("History.xml"))
+
         WriteSettings(sFileCheck:="600")
         File.WriteAllText(Path.Combine(sIn, "x.pdf"), "not a pdf")
         File.SetLastWriteTime(Path.Combine(sIn, "x.pdf"), Now.AddHours(-1))
-        WritePdf(Path.Combine(sIn, "recent.pdf"))
-
-        Dim dpProcess As New DirectoryProcessing()
-        dpProcess.DirProc(Path.Combine(sIn, "missing"), sOut)
-        Assert.False(File.Exists("History.xml"))
 
         dpProcess.DirProc(sIn, sOut)
         Assert.Equal({"Error: During ghostscript conversion"}, Results())

@@ -58,10 +58,24 @@ Public Class MainFormTests
             frmMain.btnSave.PerformClick()
             Assert.Equal({sOther, sOut}, Values("TransferDirectories.xml", "Output"))
 
+            ' Sorted by Input, descending: the grid's second row is the file's first pair.
+            frmMain.grdDirectories.Sort(frmMain.grdDirectories.Columns(0), ComponentModel.ListSortDirection.Descending)
+            frmMain.grdDirectories.CurrentCell = Nothing
             frmMain.grdDirectories.CurrentCell = frmMain.grdDirectories.Rows(1).Cells(0)
+            Assert.Equal(sIn, frmMain.txtInput.Text)
             frmMain.btnDelete.PerformClick()
-            Assert.Equal({sIn}, Values("TransferDirectories.xml", "Input"))
+            Assert.Equal({sOther}, Values("TransferDirectories.xml", "Input"))
             Assert.Equal(1, frmMain.grdDirectories.Rows.Count)
+
+            ' Deleting the only pair clears the selection, so the next save adds a pair.
+            frmMain.grdDirectories.CurrentCell = Nothing
+            frmMain.grdDirectories.CurrentCell = frmMain.grdDirectories.Rows(0).Cells(0)
+            frmMain.btnDelete.PerformClick()
+            Assert.False(frmMain.btnDelete.Visible)
+            frmMain.txtInput.Text = sIn
+            frmMain.txtOutput.Text = sOut
+            frmMain.btnSave.PerformClick()
+            Assert.Equal({sIn}, Values("TransferDirectories.xml", "Input"))
         End Using
     End Sub
 
@@ -103,6 +117,7 @@ Public Class MainFormTests
     <Fact>
     Public Sub OutputDevicesAreEditedDeletedAndDefaulted()
         NewWorkFolder()
+        WriteSettings(sTimer:="3")
         Using frmMain As Main = OpenForm()
             frmMain.cntrlTabs.SelectedTab = frmMain.tabOutputDevices
             Dim grdDevices As DataGridView = frmMain.grdDevices
@@ -112,12 +127,20 @@ Public Class MainFormTests
             Assert.Equal(sShown, Values("OutputDevices.xml", "Device"))
             Assert.Contains("bmp16m", sShown)
             Assert.True(frmMain.cmbOutputDevice.FindStringExact("bmp16m") >= 0)
+            ' The saved settings stay on the form.
+            Assert.Equal({"3", "tiffg4"}, {frmMain.txtTimer.Text, frmMain.cmbOutputDevice.Text})
 
             Dim sRemoved As String = CStr(grdDevices.Rows(1).Cells(0).Value)
             ' As the grid's own Delete key does: Mono's Rows.RemoveAt drops the wrong row of a bound grid.
             frmMain.bsOutputDevices.RemoveAt(1)
             Assert.DoesNotContain(sRemoved, Values("OutputDevices.xml", "Device"))
             Assert.Equal(6, Values("OutputDevices.xml", "Device").Length)
+
+            ' A cleared name is left out, and no name after it is lost.
+            Dim sCleared As String = CStr(grdDevices.Rows(0).Cells(0).Value)
+            grdDevices.Rows(0).Cells(0).Value = DBNull.Value
+            Assert.DoesNotContain(sCleared, Values("OutputDevices.xml", "Device"))
+            Assert.Equal(5, Values("OutputDevices.xml", "Device").Length)
 
             frmMain.btnDevicesDefault.PerformClick()
             Assert.Equal(File.ReadAllText("OutputDevicesOriginal.xml"), File.ReadAllText("OutputDevices.xml"))
