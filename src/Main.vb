@@ -289,8 +289,8 @@ Public Class Main
         ' FindStringExact returns -1 when the device is not in the list, which clears the
         ' selection.
         cmbOutputDevice.SelectedIndex = cmbOutputDevice.FindStringExact(sDefaultOutputDevice)
-        txtResolutionX.Text = "200"
-        txtResolutionY.Text = "200"
+        txtResolutionX.Text = sDefaultResolutionX
+        txtResolutionY.Text = sDefaultResolutionY
         txtFileCheck.Text = sDefaultFileCheck
     End Sub
 
