@@ -56,7 +56,7 @@ Public Class DirectoryProcessing
             ' history entry. With Remove, it falls through and is logged as an error.
             If ((File.Exists(sOutFile)) And (Not bRemove)) Then
                 ' do nothing if outfile exists and remove is not specified
-            ElseIf File.GetLastWriteTime(SourceFiles(iCount)) < DateAdd(DateInterval.Second, (iFileCheck), Now()) Then
+            ElseIf File.GetLastWriteTime(SourceFiles(iCount)) < DateAdd(DateInterval.Second, iFileCheck, Now()) Then
                 If File.Exists(sOutFile) Then
                     sResult = "Error: Output file already exists"
                 Else
@@ -87,13 +87,11 @@ Public Class DirectoryProcessing
 
     Private Function FileProc(ByVal sInputFile As String, ByVal sOutputFile As String) As Boolean
 
-        Dim bResult As Boolean = False
         Dim gsConverter As New ConvertPDF.GSCall
         gsConverter.OutputFormat = sOutputDevice
         gsConverter.ResolutionX = iResolutionX
         gsConverter.ResolutionY = iResolutionY
-        bResult = gsConverter.Convert(sInputFile, sOutputFile)
-        Return bResult
+        Return gsConverter.Convert(sInputFile, sOutputFile)
 
     End Function
 
@@ -101,7 +99,7 @@ Public Class DirectoryProcessing
         Try
 
             Dim drSetting As DataRow
-            Dim dtSetting As New DataTable()
+            Dim dtSetting As DataTable
             Dim dsSetting As New DataSet("Settings")
 
             If File.Exists(sXMLSettings) Then
@@ -139,7 +137,7 @@ Public Class DirectoryProcessing
         Try
 
             Dim drHistory As DataRow
-            Dim dtHistory As New DataTable()
+            Dim dtHistory As DataTable
             Dim dsHistory As New DataSet("History")
 
             If File.Exists(sXMLHistory) Then

@@ -117,7 +117,6 @@ Public Class Main
     Private Sub LoadDevicesGrid()
 
         Dim dsParameters As New DataSet
-        Dim sErrorMessage As String
 
         Try
             dsParameters.ReadXml(sXMLOutputDevices)
@@ -130,7 +129,6 @@ Public Class Main
             grdDevices.DataSource = bsOutputDevices
             grdDevices.Columns(0).Width = grdDevices.Width
         Catch ex As Exception
-            sErrorMessage = ex.Message.ToString()
         End Try
 
     End Sub
@@ -196,7 +194,7 @@ Public Class Main
     Private Function SaveTransferDirectories() As Boolean
 
         Try
-            Dim dtParams As New DataTable()
+            Dim dtParams As DataTable
             Dim dr As DataRow
             Dim dsParameters As New DataSet("TransferDirectories")
             Dim bNewTable As Boolean = False
@@ -299,7 +297,7 @@ Public Class Main
         ' the tab.
         bSettingsChanges = False
         Try
-            Dim dtParams As New DataTable()
+            Dim dtParams As DataTable
             Dim dr As DataRow
             Dim dsParameters As New DataSet("Settings")
 
@@ -379,7 +377,7 @@ Public Class Main
     Private Function LoadSettings() As Boolean
 
         Try
-            Dim dtParams As New DataTable()
+            Dim dtParams As DataTable
             Dim dr As DataRow
             Dim dsParameters As New DataSet("Settings")
 
@@ -520,7 +518,7 @@ Public Class Main
 
         ' Delete line
         Try
-            Dim dtParams As New DataTable()
+            Dim dtParams As DataTable
             Dim dsParameters As New DataSet("TransferDirectories")
 
             dsParameters.ReadXml(sXMLTransferDirectories)
@@ -546,7 +544,7 @@ Public Class Main
             Exit Sub
         End If
 200:
-        Dim dtParams As New DataTable()
+        Dim dtParams As DataTable
         Dim dr As DataRow
         Dim dsParameters As New DataSet("OutputDevices")
 
